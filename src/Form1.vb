@@ -1116,6 +1116,7 @@ Public Class Form1
             Loop
         End If
 
+        DataGridView3.DataSource = Nothing
         If DataGridView3.ColumnCount > 0 Then
             Dim i As Integer = 0
             Dim dgv3col As Integer = DataGridView3.ColumnCount
@@ -1494,7 +1495,7 @@ Public Class Form1
             Do While i_row8 < i_col8
 
                 If DataGridView1.Item(4, i_row8).Value = DataGridView1.Item(4, i_row8 + 1).Value Then
-                    DataGridView1.Rows.RemoveAt(i_row8 + 1)
+                    CType(DataGridView1.DataSource, DataTable).Rows.RemoveAt(i_row8 + 1)
                     i_col8 = i_col8 - 1
                     If i_row8 + 1 = i_col8 Then
                         Exit Sub
