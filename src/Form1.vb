@@ -516,7 +516,9 @@ Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         If pri_ok = 1 Then
+            Dim controller As PrintController = PrintDocument1.PrintController
             PrintPreviewDialog1.ShowDialog()
+            PrintDocument1.PrintController = controller
         End If
     End Sub
 #End Region

@@ -121,7 +121,7 @@ Public Class ReceiptTests
     End Sub
 
     <Fact>
-    Public Sub PrintSendsThePagesOnlyOnceComputed()
+    Public Sub PrintSendsThePagesOnlyOnceComputedAndAfterAPreview()
         Dim form = StartWithReceipts()
         Dim controller As New PreviewPrintController()
         form.PrintDocument1.PrintController = controller
@@ -129,6 +129,13 @@ Public Class ReceiptTests
         Assert.Empty(controller.GetPreviewPageInfo())
 
         Compute(form, "ﾔﾏﾀﾞ", "2604", "2605")
+        Dim closer As New Timer() With {.Interval = 1000}
+        AddHandler closer.Tick, Sub()
+                                    closer.Stop()
+                                    form.PrintPreviewDialog1.Close()
+                                End Sub
+        closer.Start()
+        Click(form.Button3)
         Click(form.Button2)
         Assert.Single(controller.GetPreviewPageInfo())
     End Sub
