@@ -1,6 +1,5 @@
 Imports System.Reflection
 Imports Mono.Data.Sqlite
-Imports WindowsApplication1
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -11,7 +10,7 @@ Module Helpers
     Public ReadOnly ReceiptDatabase As String = Path.Combine(Home, "RPPCAL", "recept.mdb")
     Public ReadOnly ExclusionDatabase As String = Path.Combine(Home, "rpp_receipt", "ex_me.mdb")
 
-    ' A home holding only the given settings file lines (none: no settings file), then Form1 anew, shown.
+    ' The settings file holding just the given lines (none: no file), then Form1 anew, shown.
     Public Function StartForm1(ParamArray settings() As String) As Form1
         Global.WindowsApplication1.My.MyProject.Forms.Form1 = Nothing
         Directory.CreateDirectory(Path.GetDirectoryName(SettingsFile))

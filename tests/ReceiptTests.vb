@@ -1,5 +1,3 @@
-Imports WindowsApplication1
-
 ' Search, compute, preview, print and clear, on a receipt database made from stubs/recept.sql.
 Public Class ReceiptTests
 

@@ -1,5 +1,3 @@
-Imports WindowsApplication1
-
 Public Class StartAndDialogsTests
 
     <Fact>
