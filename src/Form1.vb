@@ -1118,7 +1118,10 @@ Public Class Form1
             Loop
         End If
 
-        DataGridView3.DataSource = Nothing
+        If DataGridView3.RowCount > 0 Then
+            DataGridView3.Columns(0).Visible = True
+            DataGridView3.CurrentCell = DataGridView3(0, 0)
+        End If
         If DataGridView3.ColumnCount > 0 Then
             Dim i As Integer = 0
             Dim dgv3col As Integer = DataGridView3.ColumnCount

@@ -54,4 +54,13 @@ Module Helpers
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New KeyEventArgs(key)})
         Application.DoEvents()
     End Sub
+
+    ' A mouse press and release on a grid's cell, as its mouse handlers get them.
+    Public Sub ClickCell(ByVal grid As DataGridView, ByVal column As Integer, ByVal row As Integer)
+        Dim cell = grid.GetCellDisplayRectangle(column, row, False)
+        For Each handler In {"OnMouseDown", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)})
+        Next
+        Application.DoEvents()
+    End Sub
 End Module

@@ -139,15 +139,24 @@ Public Class ReceiptTests
     End Sub
 
     <Fact>
-    Public Sub ClearEmptiesTheGridsAndFields()
+    Public Sub ClearAfterAPatientChosenWithTheMouseEmptiesTheGridsAndFieldsAndSearchesAgain()
         Dim form = StartWithReceipts()
-        Compute(form, "ﾔﾏﾀﾞ", "2604", "2605")
+        Click(form.Button5)
+        ClickCell(form.DataGridView3, 1, 1)
+        form.TextBox1.Text = "2604"
+        Click(form.Button1)
+        Assert.Equal("山田 花子 様", form.Label8.Text)
         Click(form.Button6)
         Assert.Equal(0, form.DataGridView2.RowCount)
         Assert.Equal(0, form.DataGridView3.ColumnCount)
         Assert.Equal("", form.TextBox1.Text & form.TextBox2.Text & form.TextBox3.Text & form.Label8.Text)
         Assert.Equal("", form.k_name)
         Assert.False(form.GroupBox1.Visible)
+
+        Click(form.Button5)
+        Assert.Equal(2, form.DataGridView3.RowCount)
+        form.DataGridView3.DrawToBitmap(New Drawing.Bitmap(form.DataGridView3.Width, form.DataGridView3.Height), form.DataGridView3.ClientRectangle)
+        Assert.True(form.Enabled)
     End Sub
 
     <Fact>
