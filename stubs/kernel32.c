@@ -45,6 +45,18 @@ static char *read_all(const char *path)
     return text;
 }
 
+/* Mono copies each string argument of a Declare back when the call returns, reading as many bytes
+   as the string has characters, and throws where those bytes end inside a multi-byte character.
+   The four arguments Windows only reads are the callers' own ByVal copies: each is left all zero bytes. */
+static void leave_empty(const char *first, const char *second, const char *third, const char *fourth)
+{
+    const char *arguments[] = { first, second, third, fourth };
+    int i;
+    for (i = 0; i < 4; i++)
+        if (arguments[i])
+            memset((char *)arguments[i], 0, strlen(arguments[i]));
+}
+
 /* Is this line the header of the section, the key's line in it (value set), or neither? */
 enum kind { OTHER, HEADER, SECTION, KEY };
 
@@ -87,11 +99,12 @@ int GetPrivateProfileStringA(const char *section, const char *key, const char *d
     free(value);
     free(text);
     free(path);
+    leave_empty(section, key, def, filename);
     return (int)strlen(buffer);
 }
 
-int WritePrivateProfileStringA(const char *section, const char *key, const char *value,
-                               const char *filename)
+static int write_profile_string(const char *section, const char *key, const char *value,
+                                const char *filename)
 {
     char *path = unix_path(filename), *text = read_all(path), *line, *next;
     FILE *f;
@@ -134,4 +147,12 @@ int WritePrivateProfileStringA(const char *section, const char *key, const char 
     free(text);
     free(path);
     return 1;
+}
+
+int WritePrivateProfileStringA(const char *section, const char *key, const char *value,
+                               const char *filename)
+{
+    int written = write_profile_string(section, key, value, filename);
+    leave_empty(section, key, value, filename);
+    return written;
 }

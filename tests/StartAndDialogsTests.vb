@@ -9,7 +9,7 @@ Public Class StartAndDialogsTests
     End Sub
 
     <Fact>
-    Public Sub Form3SetsTheHeadingAndRefusesAnEmptyCustomOne()
+    Public Sub Form3SetsTheHeadingKeptForTheNextStartAndRefusesAnEmptyCustomOne()
         Dim form = StartForm1()
         form.頭書き設定ToolStripMenuItem.PerformClick()
         Assert.False(form.Enabled)
@@ -21,11 +21,13 @@ Public Class StartAndDialogsTests
         Assert.Equal("1", form.head)
         Assert.False(form.Enabled)
 
-        dialog.RadioButton2.Checked = True
+        dialog.TextBox1.Text = "医療費領収証明書"
         Click(dialog.Button1)
-        Assert.Equal("2", form.head)
+        Assert.False(dialog.Visible)
         Assert.True(form.Enabled)
-        Assert.Contains("heading=2", File.ReadAllText(SettingsFile))
+        Assert.Equal({"3", "医療費領収証明書"}, {form.head, form.name3})
+        form = StartForm1(File.ReadAllLines(SettingsFile))
+        Assert.Equal({"3", "医療費領収証明書"}, {form.head, form.name3})
     End Sub
 
     <Fact>
