@@ -995,6 +995,7 @@ Public Class Form1
         cmd1.CommandText = "SELECT patcod,patknj From PATMAS WHERE patank LIKE ? ORDER BY patknj"
         cmd1.Parameters.AddWithValue("?", "%" + kan + "%")
         adapter.Fill(dataTable)
+        Call dgv3_first()
         DataGridView3.DataSource = dataTable
         DataGridView3.Columns(0).HeaderText = "患者コード"
         DataGridView3.Columns(1).HeaderText = "患者名"
@@ -1118,10 +1119,7 @@ Public Class Form1
             Loop
         End If
 
-        If DataGridView3.RowCount > 0 Then
-            DataGridView3.Columns(0).Visible = True
-            DataGridView3.CurrentCell = DataGridView3(0, 0)
-        End If
+        Call dgv3_first()
         If DataGridView3.ColumnCount > 0 Then
             Dim i As Integer = 0
             Dim dgv3col As Integer = DataGridView3.ColumnCount
@@ -1155,6 +1153,14 @@ Public Class Form1
                 DataGridView6.Rows.RemoveAt(0)
                 dgv6row = dgv6row - 1
             Loop
+        End If
+    End Sub
+
+    '患者リストを先頭の列へ戻す（列を消す前、検索結果を結合する前）
+    Private Sub dgv3_first()
+        If DataGridView3.RowCount > 0 Then
+            DataGridView3.Columns(0).Visible = True
+            DataGridView3.CurrentCell = DataGridView3(0, 0)
         End If
     End Sub
 

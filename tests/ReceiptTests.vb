@@ -141,6 +141,7 @@ Public Class ReceiptTests
     <Fact>
     Public Sub ClearAfterAPatientChosenWithTheMouseEmptiesTheGridsAndFieldsAndSearchesAgain()
         Dim form = StartWithReceipts()
+        Dim paint = Sub() form.DataGridView3.DrawToBitmap(New Drawing.Bitmap(form.DataGridView3.Width, form.DataGridView3.Height), form.DataGridView3.ClientRectangle)
         Click(form.Button5)
         ClickCell(form.DataGridView3, 1, 1)
         form.TextBox1.Text = "2604"
@@ -155,7 +156,18 @@ Public Class ReceiptTests
 
         Click(form.Button5)
         Assert.Equal(2, form.DataGridView3.RowCount)
-        form.DataGridView3.DrawToBitmap(New Drawing.Bitmap(form.DataGridView3.Width, form.DataGridView3.Height), form.DataGridView3.ClientRectangle)
+        paint()
+
+        ' A patient chosen, then a search that finds nobody, before CLEAR.
+        ClickCell(form.DataGridView3, 1, 1)
+        form.TextBox3.Text = "ﾜﾀ"
+        Click(form.Button5)
+        Assert.Equal(0, form.DataGridView3.RowCount)
+        Click(form.Button6)
+        paint()
+        Click(form.Button5)
+        Assert.Equal(2, form.DataGridView3.RowCount)
+        paint()
         Assert.True(form.Enabled)
     End Sub
 
