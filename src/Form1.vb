@@ -314,11 +314,11 @@ Public Class Form1
                 End If
             Else
                 If TextBox2.Text = "" Then
-                    Label14.Text = "平成" + Microsoft.VisualBasic.Left(TextBox1.Text, 2) + "年" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "月分"
+                    Label14.Text = If(reiwa1 = 1, If(nen1 = "01", "令和元", "令和" + Val(nen1).ToString("0")), "平成" + nen1) + "年" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "月分"
                     Label15.Visible = False
                 Else
-                    Label14.Text = "平成" + Microsoft.VisualBasic.Left(TextBox1.Text, 2) + "年" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "月 から"
-                    Label15.Text = "平成" + Microsoft.VisualBasic.Left(TextBox2.Text, 2) + "年" + Microsoft.VisualBasic.Right(TextBox2.Text, 2) + "月 迄"
+                    Label14.Text = If(reiwa1 = 1, If(nen1 = "01", "令和元", "令和" + Val(nen1).ToString("0")), "平成" + nen1) + "年" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "月 から"
+                    Label15.Text = If(reiwa2 = 1, If(nen2 = "01", "令和元", "令和" + Val(nen2).ToString("0")), "平成" + nen2) + "年" + Microsoft.VisualBasic.Right(TextBox2.Text, 2) + "月 迄"
 
                 End If
             End If
@@ -337,11 +337,11 @@ Public Class Form1
                 Label23.Text = "計算中"
                 Dim hini3, hini4 As String
                 hini3 = "" : hini4 = ""
-                hini3 = "H" + Microsoft.VisualBasic.Left(TextBox1.Text, 2) + "/" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "/01"
+                hini3 = If(reiwa1 = 1, "R", "H") + nen1 + "/" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "/01"
                 If TextBox2.Text = "" Then
-                    hini4 = "H" + Microsoft.VisualBasic.Left(TextBox1.Text, 2) + "/" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "/31"
+                    hini4 = If(reiwa2 = 1, "R", "H") + nen2 + "/" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "/31"
                 Else
-                    hini4 = "H" + Microsoft.VisualBasic.Left(TextBox2.Text, 2) + "/" + Microsoft.VisualBasic.Right(TextBox2.Text, 2) + "/31"
+                    hini4 = If(reiwa2 = 1, "R", "H") + nen2 + "/" + Microsoft.VisualBasic.Right(TextBox2.Text, 2) + "/31"
                 End If
 
                 Call hyou5(hini3, hini4)

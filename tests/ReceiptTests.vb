@@ -182,8 +182,11 @@ Public Class ReceiptTests
         MakeDatabase(ExclusionDatabase, "ex_me.sql", New Object() {"ex_masta", 620000003})
         form = StartForm1()
         form.CheckBox1.Checked = True
-        form.TextBox1.Text = "3004"
+        form.TextBox1.Text = "1804"
+        form.TextBox2.Text = "1905"
         Click(form.Button1)
+        Assert.Equal("平成30年04月 から", form.Label14.Text)
+        Assert.Equal("令和元年05月 迄", form.Label15.Text)
         Assert.Equal(2, form.DataGridView5.RowCount)
         Assert.Equal("28", form.Label25.Text)
         Assert.Equal("70", form.Label26.Text)
