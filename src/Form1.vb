@@ -337,12 +337,8 @@ Public Class Form1
                 Label23.Text = "計算中"
                 Dim hini3, hini4 As String
                 hini3 = "" : hini4 = ""
-                hini3 = If(reiwa1 = 1, "R", "H") + nen1 + "/" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "/01"
-                If TextBox2.Text = "" Then
-                    hini4 = If(reiwa2 = 1, "R", "H") + nen2 + "/" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "/31"
-                Else
-                    hini4 = If(reiwa2 = 1, "R", "H") + nen2 + "/" + Microsoft.VisualBasic.Right(TextBox2.Text, 2) + "/31"
-                End If
+                hini3 = hini1
+                hini4 = hini2
 
                 Call hyou5(hini3, hini4)
                 Call db5()
