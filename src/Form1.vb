@@ -335,12 +335,7 @@ Public Class Form1
                 Panel2.Enabled = False
                 Panel3.Visible = True
                 Label23.Text = "計算中"
-                Dim hini3, hini4 As String
-                hini3 = "" : hini4 = ""
-                hini3 = hini1
-                hini4 = hini2
-
-                Call hyou5(hini3, hini4)
+                Call hyou5(hini1, hini2)
                 Call db5()
 
                 Panel3.Visible = False
