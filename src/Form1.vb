@@ -155,9 +155,6 @@ Public Class Form1
         Dim margin As New System.Drawing.Printing.Margins(0, 0, 0, 0)
         PrintDocument1.DefaultPageSettings.Margins = margin
         Call a4()
-        Dim _ti As New System.Globalization.CultureInfo("ja-JP", True)
-        _ti.DateTimeFormat.Calendar = New System.Globalization.JapaneseCalendar()
-        Dim dt As Date = Date.Today
         If (Val(Microsoft.VisualBasic.Left(Now.ToString(), 4)) >= 2019 And Val(Mid(Now.ToString(), 6, 2)) >= 5) Or Val(Microsoft.VisualBasic.Left(Now.ToString(), 4)) >= 2020 Then
             If Val(Microsoft.VisualBasic.Left(Now.ToString(), 4)) = 2019 Then
                 tDate = "令和元年" + Mid(Now.ToString(), 6, 2) + "月" + Mid(Now.ToString(), 9, 2) + "日"
@@ -353,14 +350,6 @@ Public Class Form1
         'データアダプタを作成
         Dim adapter As New OleDbDataAdapter(cmd1)
         Dim dataTable As New DataTable()
-        Dim wareki_day As String
-        wareki_day = ""
-
-        Dim dt1 As Date
-        dt1 = DateValue(CStr(Now))
-        Dim jp As New System.Globalization.JapaneseCalendar
-        Dim gengou_rei As String() = {"M", "T", "S", "H"} '* 明治、大正、昭和、平成の順  
-        wareki_day = dt1.ToString("{0}{1}/MM/dd")
         cmd1.CommandText = "SELECT RPPSTMHIST.stmday,RPPSTMHIST.yakpay,RPPSTMHIST.tenchk,RPPSTMBYOIN.medname,RPPSTMBYOIN.r_stmcode From RPPSTMHIST LEFT JOIN RPPSTMBYOIN ON RPPSTMHIST.stmcode = RPPSTMBYOIN.r_stmcode WHERE (RPPSTMHIST.stmday >= ? And RPPSTMHIST.stmday <= ?) and Val(RPPSTMHIST.yakpay) > " + "0 " + " and RPPSTMHIST.patcod = " + k_code.ToString() + " ORDER BY Left(RPPSTMHIST.stmday, 7),RPPSTMBYOIN.medname,RPPSTMBYOIN.r_stmcode"
         cmd1.Parameters.AddWithValue("?", hini1)
         cmd1.Parameters.AddWithValue("?", hini2)
@@ -731,7 +720,7 @@ Public Class Form1
                 e.Graphics.DrawString(s20, font14, Brushes.Black, 40, 460 + 22 * i_gyo - tyo)
 
             Else
-                Dim s10_1, s10_2, ss10_1 As String
+                Dim s10_1, s10_2 As String
                 s10_1 = Mid(DataGridView2.Item(0, i_row3).Value, 2, 2)
                 If Mid(DataGridView2.Item(0, i_row3).Value, 5, 1) = "0" Then
                     s10_2 = Microsoft.VisualBasic.Right(DataGridView2.Item(0, i_row3).Value, 2).Replace("0", "")
@@ -1235,7 +1224,6 @@ Public Class Form1
 
             Dim i_row10 As Integer = 0
             Dim i_col10 As Integer = DataGridView1.RowCount
-            Dim chk_list(9, DataGridView1.RowCount) As String
 
             Do While i_row10 < i_col10
                 If DataGridView1(8, i_row10).Value = True Then
@@ -1397,13 +1385,6 @@ Public Class Form1
         'データアダプタを作成
         Dim adapter As New OleDbDataAdapter(cmd1)
         Dim dataTable As New DataTable()
-        Dim wareki_day As String
-        wareki_day = ""
-        Dim dt1 As Date
-        dt1 = DateValue(CStr(Now))
-        Dim jp As New System.Globalization.JapaneseCalendar
-        Dim gengou_rei As String() = {"M", "T", "S", "H"} '* 明治、大正、昭和、平成の順  
-        wareki_day = dt1.ToString("{0}{1}/MM/dd")
         cmd1.CommandText = "SELECT RPPSTMPHY.knpplus,RPPSTMPHY.yakname,RPPSTMPHY.yakrate,RPPSTMPHY.kouflag,RPPSTMPHY.heft,RPPSTMINFO.days From ((RPPSTMPHY LEFT JOIN RPPSTMINFO ON RPPSTMPHY.r_infocode = RPPSTMINFO.infocode) LEFT JOIN RPPSTMBYOIN ON RPPSTMINFO.r_paycode = RPPSTMBYOIN.paycode) WHERE RPPSTMBYOIN.outdate Between ? And ?"
         cmd1.Parameters.AddWithValue("?", hini1)
         cmd1.Parameters.AddWithValue("?", hini2)
