@@ -557,8 +557,6 @@ Public Class Form1
                 End If
 
                 Dim font1 As New System.Drawing.Font("ＭＳ 明朝", 14, System.Drawing.FontStyle.Regular)
-                Dim w1 As Integer = e.Graphics.MeasureString(s1, font1).Width
-                Dim x1 As Integer = ((box.Width - w1) / 2)
                 e.Graphics.DrawString(s1, font1, Brushes.Black, 50, 185)
 
             Else
@@ -593,20 +591,14 @@ Public Class Form1
                 If reiwa1 = 0 And reiwa2 = 0 Then
                     Dim s1 As String = "平成" + t1 + "年" + t2 + "月" + "  から" + "  平成" + t3 + "年" + t4 + "月 迄"
                     Dim font1 As New System.Drawing.Font("ＭＳ 明朝", 14, System.Drawing.FontStyle.Regular)
-                    Dim w1 As Integer = e.Graphics.MeasureString(s1, font1).Width
-                    Dim x1 As Integer = (box.Width - w1) / 2
                     e.Graphics.DrawString(s1, font1, Brushes.Black, 50, 185)
                 ElseIf reiwa1 = 0 And reiwa2 = 1 Then
                     Dim s1 As String = "平成" + t1 + "年" + t2 + "月" + "  から" + "  令和" + t3 + "年" + t4 + "月 迄"
                     Dim font1 As New System.Drawing.Font("ＭＳ 明朝", 14, System.Drawing.FontStyle.Regular)
-                    Dim w1 As Integer = e.Graphics.MeasureString(s1, font1).Width
-                    Dim x1 As Integer = (box.Width - w1) / 2
                     e.Graphics.DrawString(s1, font1, Brushes.Black, 50, 185)
                 ElseIf reiwa1 = 1 Then
                     Dim s1 As String = "令和" + t1 + "年" + t2 + "月" + "  から" + "  令和" + t3 + "年" + t4 + "月 迄"
                     Dim font1 As New System.Drawing.Font("ＭＳ 明朝", 14, System.Drawing.FontStyle.Regular)
-                    Dim w1 As Integer = e.Graphics.MeasureString(s1, font1).Width
-                    Dim x1 As Integer = (box.Width - w1) / 2
                     e.Graphics.DrawString(s1, font1, Brushes.Black, 50, 185)
                 End If
 
@@ -680,27 +672,19 @@ Public Class Form1
         '調剤月
         Dim font10 As New System.Drawing.Font("ＭＳ 明朝", 12, System.Drawing.FontStyle.Regular)
         Dim s10 As String = "調剤月"
-        Dim x10 As Integer = e.Graphics.MeasureString(s10, font10).Width
-        Dim x10_1 As Integer = box.Width - x10 - 60
         e.Graphics.DrawString(s10, font10, Brushes.Black, 40, 435 - tyo)
 
         '負担金額
         Dim font11 As New System.Drawing.Font("ＭＳ 明朝", 12, System.Drawing.FontStyle.Regular)
         Dim s11 As String = "負担金額"
-        Dim x11 As Integer = e.Graphics.MeasureString(s11, font11).Width
-        Dim x11_1 As Integer = box.Width - x11 - 60
         e.Graphics.DrawString(s11, font11, Brushes.Black, 190, 435 - tyo)
         '保険点数
         Dim font12 As New System.Drawing.Font("ＭＳ 明朝", 12, System.Drawing.FontStyle.Regular)
         Dim s12 As String = "保険点数"
-        Dim x12 As Integer = e.Graphics.MeasureString(s12, font12).Width
-        Dim x12_1 As Integer = box.Width - x12 - 60
         e.Graphics.DrawString(s12, font12, Brushes.Black, 315, 435 - tyo)
         '医療機関
         Dim font13 As New System.Drawing.Font("ＭＳ 明朝", 12, System.Drawing.FontStyle.Regular)
         Dim s13 As String = "医療機関"
-        Dim x13 As Integer = e.Graphics.MeasureString(s13, font13).Width
-        Dim x13_1 As Integer = box.Width - x13 - 60
         e.Graphics.DrawString(s13, font13, Brushes.Black, 470, 435 - tyo)
 
         '罫線
