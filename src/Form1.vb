@@ -365,16 +365,16 @@ Public Class Form1
     Private Sub hen()
         Try
             Dim i_row As Integer = 0
-            Dim i_col As Integer = DataGridView1.RowCount
+            Dim dgv1row As Integer = DataGridView1.RowCount
             Dim hen_pay As Integer = 0
             Dim hen_ten As Integer = 0
             Dim i_row1 As Integer = 0
 
             hen_pay = Val(DataGridView1.Item(1, 0).Value)
             hen_ten = Val(DataGridView1.Item(2, 0).Value)
-            Do While i_row < i_col
+            Do While i_row < dgv1row
 
-                If i_row + 1 >= i_col Then
+                If i_row + 1 >= dgv1row Then
                     DataGridView2.Rows.Add()
                     DataGridView2.Item(0, i_row1).Value = Microsoft.VisualBasic.Left(DataGridView1.Item(0, i_row).Value, 6)
 
@@ -440,12 +440,12 @@ Public Class Form1
             tyo1 = 0
             tyo2 = 0
             chk_row1 = 0
-            Dim knkarm As Integer = DataGridView2.RowCount
+            Dim dgv2row As Integer = DataGridView2.RowCount
             tyo1 = Val(DataGridView2.Item(1, 0).Value)
             tyo2 = Val(DataGridView2.Item(2, 0).Value)
 
-            Do While chk_row1 < knkarm
-                If chk_row1 + 1 >= knkarm Then
+            Do While chk_row1 < dgv2row
+                If chk_row1 + 1 >= dgv2row Then
                     DataGridView2.Rows.Insert(chk_row1 + 1)
                     DataGridView2.Item(0, chk_row1 + 1).Value = "＊" + " 小計"
                     DataGridView2.Item(1, chk_row1 + 1).Value = tyo1
@@ -458,7 +458,7 @@ Public Class Form1
                     tyo1 = tyo1 + Val(DataGridView2.Item(1, chk_row1 + 1).Value)
                     tyo2 = tyo2 + Val(DataGridView2.Item(2, chk_row1 + 1).Value)
                     chk_row1 = chk_row1 + 1
-                    If chk_row1 + 1 = knkarm Then
+                    If chk_row1 + 1 = dgv2row Then
                         DataGridView2.Rows.Insert(chk_row1 + 1)
                         DataGridView2.Item(0, chk_row1 + 1).Value = "＊" + " 小計"
                         DataGridView2.Item(1, chk_row1 + 1).Value = tyo1
@@ -472,9 +472,9 @@ Public Class Form1
                     DataGridView2.Item(2, chk_row1 + 1).Value = tyo2
                     tyo1 = 0
                     tyo2 = 0
-                    knkarm = knkarm + 1
+                    dgv2row = dgv2row + 1
                     chk_row1 = chk_row1 + 2
-                    If chk_row1 - 1 > knkarm Then
+                    If chk_row1 - 1 > dgv2row Then
                         Exit Do
                     Else
                         tyo1 = Val(DataGridView2.Item(1, chk_row1).Value)
@@ -1207,12 +1207,12 @@ Public Class Form1
         If Me.PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             Dim i_row10 As Integer = 0
-            Dim i_col10 As Integer = DataGridView1.RowCount
+            Dim dgv1row As Integer = DataGridView1.RowCount
 
-            Do While i_row10 < i_col10
+            Do While i_row10 < dgv1row
                 If DataGridView1(8, i_row10).Value = True Then
                     DataGridView1.Rows.RemoveAt(i_row10)
-                    i_col10 = i_col10 - 1
+                    dgv1row = dgv1row - 1
                 Else
                     i_row10 = i_row10 + 1
                 End If
@@ -1259,10 +1259,10 @@ Public Class Form1
 
         If DataGridView4.RowCount > 0 Then
             Dim i As Integer = 0
-            Dim dgv4col As Integer = DataGridView4.RowCount
-            Do While i < dgv4col
+            Dim dgv4row As Integer = DataGridView4.RowCount
+            Do While i < dgv4row
                 DataGridView4.Rows.RemoveAt(0)
-                dgv4col = dgv4col - 1
+                dgv4row = dgv4row - 1
             Loop
         End If
         If DataGridView5.RowCount > 0 Then
@@ -1426,12 +1426,12 @@ Public Class Form1
         Dim i_row7 As Integer = 0
         Do While i_row7 < DataGridView7.RowCount
             Dim i_row8 As Integer = 0
-            Dim i_col8 As Integer = DataGridView5.RowCount
+            Dim dgv5row As Integer = DataGridView5.RowCount
 
-            Do While i_row8 < i_col8
+            Do While i_row8 < dgv5row
                 If Val(Microsoft.VisualBasic.Left(DataGridView5.Item(0, i_row8).Value, 9)) = DataGridView7.Item(0, i_row7).Value Then
                     DataGridView5.Rows.RemoveAt(i_row8)
-                    i_col8 = i_col8 - 1
+                    dgv5row = dgv5row - 1
                 Else
                     i_row8 = i_row8 + 1
                 End If
@@ -1458,13 +1458,13 @@ Public Class Form1
         If DataGridView1.RowCount = 1 Then
         Else
             Dim i_row8 As Integer = 0
-            Dim i_col8 As Integer = DataGridView1.RowCount
-            Do While i_row8 < i_col8
+            Dim dgv1row As Integer = DataGridView1.RowCount
+            Do While i_row8 < dgv1row
 
                 If DataGridView1.Item(4, i_row8).Value = DataGridView1.Item(4, i_row8 + 1).Value Then
                     CType(DataGridView1.DataSource, DataTable).Rows.RemoveAt(i_row8 + 1)
-                    i_col8 = i_col8 - 1
-                    If i_row8 + 1 = i_col8 Then
+                    dgv1row = dgv1row - 1
+                    If i_row8 + 1 = dgv1row Then
                         Exit Sub
                     End If
                 Else
