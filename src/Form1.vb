@@ -1318,7 +1318,7 @@ Public Class Form1
         Do While i_row < DataGridView6.RowCount
 
             DataGridView5.Rows.Add()
-            DataGridView5.Item(0, i_row).Value = (DataGridView6.Item(0, i_row).Value)
+            DataGridView5.Item(0, i_row).Value = DataGridView6.Item(0, i_row).Value
             DataGridView5.Item(1, i_row).Value = DataGridView6.Item(1, i_row).Value
             DataGridView5.Item(2, i_row).Value = Val(DataGridView6.Item(4, i_row).Value) * Val(DataGridView6.Item(5, i_row).Value) / Val(DataGridView6.Item(2, i_row).Value)
             DataGridView5.Item(3, i_row).Value = DataGridView6.Item(3, i_row).Value
