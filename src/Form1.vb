@@ -311,11 +311,11 @@ Public Class Form1
                 End If
             Else
                 If TextBox2.Text = "" Then
-                    Label14.Text = If(reiwa1 = 1, If(nen1 = "01", "令和元", "令和" + Val(nen1).ToString("0")), "平成" + nen1) + "年" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "月分"
+                    Label14.Text = wareki_nen(reiwa1, nen1) + "年" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "月分"
                     Label15.Visible = False
                 Else
-                    Label14.Text = If(reiwa1 = 1, If(nen1 = "01", "令和元", "令和" + Val(nen1).ToString("0")), "平成" + nen1) + "年" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "月 から"
-                    Label15.Text = If(reiwa2 = 1, If(nen2 = "01", "令和元", "令和" + Val(nen2).ToString("0")), "平成" + nen2) + "年" + Microsoft.VisualBasic.Right(TextBox2.Text, 2) + "月 迄"
+                    Label14.Text = wareki_nen(reiwa1, nen1) + "年" + Microsoft.VisualBasic.Right(TextBox1.Text, 2) + "月 から"
+                    Label15.Text = wareki_nen(reiwa2, nen2) + "年" + Microsoft.VisualBasic.Right(TextBox2.Text, 2) + "月 迄"
 
                 End If
             End If
@@ -342,6 +342,11 @@ Public Class Form1
         End If
 
     End Sub
+
+    '元号と年（平成30、令和元、令和8）
+    Private Function wareki_nen(ByVal reiwa As Integer, ByVal nen As String) As String
+        Return If(reiwa = 1, If(nen = "01", "令和元", "令和" + Val(nen).ToString("0")), "平成" + nen)
+    End Function
 #End Region
 #Region "sub_hyou"
     Private Sub hyou(ByVal hini1 As String, ByVal hini2 As String)
